@@ -10,51 +10,7 @@ Imports System.Web.UI.WebControls
 Namespace ASP
 Public Class passessment_assessmentstayincreaselist_aspx
     Inherits Global.PAssessment_AssessmentStayIncreaseList
-
-    '''<summary>
-    '''ScriptManager1 control.
-    '''</summary>
-    Protected WithEvents ScriptManager1 As Global.System.Web.UI.ScriptManager
-
-    '''<summary>
-    '''divLoadMessage control.
-    '''</summary>
-    Protected WithEvents divLoadMessage As Global.System.Web.UI.UpdateProgress
-
-    '''<summary>
-    '''updMessage control.
-    '''</summary>
-    Protected WithEvents updMessage As Global.System.Web.UI.UpdatePanel
-
-    '''<summary>
-    '''rdoCash control.
-    '''</summary>
-    Protected WithEvents rdoCash As Global.System.Web.UI.WebControls.RadioButton
-
-    '''<summary>
-    '''rdoCrInsu control.
-    '''</summary>
-    Protected WithEvents rdoCrInsu As Global.System.Web.UI.WebControls.RadioButton
-
-    '''<summary>
-    '''lblData control.
-    '''</summary>
-    Protected WithEvents lblData As Global.System.Web.UI.WebControls.Label
-
-    '''<summary>
-    '''btnPrint control.
-    '''</summary>
-    Protected WithEvents btnPrint As Global.System.Web.UI.HtmlControls.HtmlButton
-
-    '''<summary>
-    '''grdStayIncGrid control.
-    '''</summary>
-    Protected WithEvents grdStayIncGrid As Global.System.Web.UI.WebControls.GridView
-
-    '''<summary>
-    '''DischargeRequest control.
-    '''</summary>
-    Protected WithEvents DischargeRequest As Global.System.Web.UI.HtmlControls.HtmlForm
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
 
@@ -665,6 +621,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
         ctrl.CssClass = "CommonTable"
         ctrl.BorderStyle = BorderStyle.None
         ctrl.CellPadding = 10
+        ctrl.AllowPaging = True
         ctrl.PageSize = 15
         ctrl.AutoGenerateColumns = False
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "margin-top: 5px;")
