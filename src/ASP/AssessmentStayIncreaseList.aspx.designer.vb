@@ -121,23 +121,17 @@ Public Class passessment_assessmentstayincreaselist_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control4(ByVal __ctrl As TableItemStyle)
-        Dim style As TableItemStyle = __ctrl
-        Dim height As Unit = New Unit(30.0R, UnitType.Pixel)
-        style.Height = height
+        __ctrl.Height = New Unit(30.0R, UnitType.Pixel)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control5(ByVal __ctrl As TableItemStyle)
-        Dim style As TableItemStyle = __ctrl
-        Dim height As Unit = New Unit(30.0R, UnitType.Pixel)
-        style.Height = height
+        __ctrl.Height = New Unit(30.0R, UnitType.Pixel)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Sub __BuildControl__control6(ByVal __ctrl As TableItemStyle)
-        Dim style As TableItemStyle = __ctrl
-        Dim height As Unit = New Unit(30.0R, UnitType.Pixel)
-        style.Height = height
+        __ctrl.Height = New Unit(30.0R, UnitType.Pixel)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -165,9 +159,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
     End Function
 
     Public Sub __DataBinding__control12(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataItemContainer As IDataItemContainer
         Dim target As Label = CType(sender, Label)
-        dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         target.Text = System.Convert.ToString(Me.Eval("Sl_No"), CultureInfo.CurrentCulture)
     End Sub
 
@@ -200,9 +192,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
     End Function
 
     Public Sub __DataBinding__control15(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataItemContainer As IDataItemContainer
         Dim target As Label = CType(sender, Label)
-        dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = System.Convert.ToString(Me.Eval("PTC_PTNAME"), CultureInfo.CurrentCulture)
         End If
@@ -248,9 +238,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
     End Function
 
     Public Sub __DataBinding__control18(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataItemContainer As IDataItemContainer
         Dim target As Label = CType(sender, Label)
-        dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = System.Convert.ToString(Me.Eval("PT_NO"), CultureInfo.CurrentCulture)
         End If
@@ -296,9 +284,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
     End Function
 
     Public Sub __DataBinding__control21(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataItemContainer As IDataItemContainer
         Dim target As Label = CType(sender, Label)
-        dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = System.Convert.ToString(Me.Eval("IP_NO"), CultureInfo.CurrentCulture)
         End If
@@ -353,9 +339,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
     End Function
 
     Public Sub __DataBinding__control25(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataItemContainer As IDataItemContainer
         Dim target As Label = CType(sender, Label)
-        dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = System.Convert.ToString(Me.Eval("RCC_DESC"), CultureInfo.CurrentCulture)
         End If
@@ -401,9 +385,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
     End Function
 
     Public Sub __DataBinding__control28(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataItemContainer As IDataItemContainer
         Dim target As Label = CType(sender, Label)
-        dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = System.Convert.ToString(Me.Eval("ApprDays"), CultureInfo.CurrentCulture)
         End If
@@ -449,9 +431,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
     End Function
 
     Public Sub __DataBinding__control31(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataItemContainer As IDataItemContainer
         Dim target As Label = CType(sender, Label)
-        dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = System.Convert.ToString(Me.Eval("PAN_PNROOMDAYS"), CultureInfo.CurrentCulture)
         End If
@@ -497,9 +477,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
     End Function
 
     Public Sub __DataBinding__control34(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataItemContainer As IDataItemContainer
         Dim target As Label = CType(sender, Label)
-        dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.Text = System.Convert.ToString(Me.Eval("DateDif"), CultureInfo.CurrentCulture)
         End If
@@ -549,9 +527,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
     End Function
 
     Public Sub __DataBinding__control37(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim dataItemContainer As IDataItemContainer
         Dim target As ImageButton = CType(sender, ImageButton)
-        dataItemContainer = CType(target.BindingContainer, IDataItemContainer)
         If Me.Page.GetDataItem() IsNot Nothing Then
             target.CommandArgument = System.Convert.ToString(Me.Eval("PAN_CODE"), CultureInfo.CurrentCulture)
         End If
@@ -590,7 +566,6 @@ Public Class passessment_assessmentstayincreaselist_aspx
     Private Sub __BuildControl__control9(ByVal __ctrl As DataControlFieldCollection)
         Dim slField As TemplateField = Me.__BuildControl__control10()
         __ctrl.Add(slField)
-        Dim actionField As TemplateField
         Dim nameField As TemplateField = Me.__BuildControl__control13()
         __ctrl.Add(nameField)
         Dim patientField As TemplateField = Me.__BuildControl__control16()
@@ -607,7 +582,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
         __ctrl.Add(assessedField)
         Dim stayField As TemplateField = Me.__BuildControl__control32()
         __ctrl.Add(stayField)
-        actionField = Me.__BuildControl__control35()
+        Dim actionField As TemplateField = Me.__BuildControl__control35()
         __ctrl.Add(actionField)
     End Sub
 
@@ -626,9 +601,7 @@ Public Class passessment_assessmentstayincreaselist_aspx
         ctrl.AutoGenerateColumns = False
         CType(ctrl, IAttributeAccessor).SetAttribute("Style", "margin-top: 5px;")
         ctrl.GridLines = GridLines.None
-        Dim grid As GridView = ctrl
-        Dim width As Unit = New Unit(99.0R, UnitType.Percentage)
-        grid.Width = width
+        ctrl.Width = New Unit(99.0R, UnitType.Percentage)
         Me.__BuildControl__control4(ctrl.RowStyle)
         Me.__BuildControl__control5(ctrl.AlternatingRowStyle)
         Me.__BuildControl__control6(ctrl.HeaderStyle)
