@@ -8,7 +8,7 @@ Imports System.Globalization
 
 Partial Class PAssessment_AssessmentStayIncreaseList
     Inherits System.Web.UI.Page
-    Dim _PassessBLL As New Cylaza.Sysatro.CAS.Domain.PAssessmentBLL
+    Dim _PassessBLL As New PAssessmentBLL
     Dim _GenFun As New GenFunction
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If Not Me.Page.IsPostBack Then
@@ -40,8 +40,7 @@ Partial Class PAssessment_AssessmentStayIncreaseList
         Try
             ' This must run before Session("HoCode") is read below.
             _GenFun.CheckSession()
-            Dim dtFinalAssess As New DataTable
-            dtFinalAssess = _PassessBLL.GetFinalAssessmentOfInPatients("", Session("HoCode").ToString().Trim(), "")
+            Dim dtFinalAssess As DataTable = _PassessBLL.GetFinalAssessmentOfInPatients("", Session("HoCode").ToString().Trim(), "")
             If (dtFinalAssess.Rows.Count > 0) Then
                 Dim dtStayinIncreaseList As New DataTable
                 dtStayinIncreaseList.Columns.Add("Sl_No")
@@ -98,7 +97,7 @@ Partial Class PAssessment_AssessmentStayIncreaseList
                         Dim appDaysV As Double = 0.0
                         ' A missing approval day becomes 0, and the check below requires more than
                         ' 0, so corporate or insurance patients with no approval are never listed.
-                        appDaysV = IIf(IsDBNull((row("PAN_APPROVALDAY"))), 0, (row("PAN_APPROVALDAY")))
+                        appDaysV = IIf(IsDBNull(row("PAN_APPROVALDAY")), 0, row("PAN_APPROVALDAY"))
                         ' A non-cash patient is listed when the approved days are above zero and
                         ' below DateDif. With 4 approved days and DateDif 6 the patient is listed.
                         If appDaysV > 0 And appDaysV < row("DateDif") And row("PAC_PAYCASH") <> "Y" Then
